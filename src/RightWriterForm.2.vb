@@ -1,0 +1,175 @@
+#Region "Imports statements"
+
+Imports System.IO
+Imports System.Drawing.Printing
+Imports System.Diagnostics
+Imports System.Runtime.Serialization.Formatters.Binary
+Imports System.Web
+Imports System.ComponentModel
+
+#End Region
+
+Partial Public Class RightWriterForm
+    Inherits System.Windows.Forms.Form
+
+#Region "Form Control Declarations"
+
+#End Region
+
+#Region " Component designer generated code "
+
+
+#End Region
+
+#Region "Debug Code"
+
+    ''' <summary>
+    ''' Shows the message only in debug mode, with the form's title as the caption.
+    ''' </summary>
+    Sub CheckInDebug(ByVal Message As String)
+        If My.Application.inDebug = True Then ' Check if we are in debug mode
+            MessageBox.Show(Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+        End If
+    End Sub
+
+#End Region
+
+#Region "Check Shareware Limitations"
+
+    Public Sub CleanFiles()
+        CheckInDebug("Enter CleanFiles Subroutine")
+
+        CheckInDebug("Shareware Version")
+
+        CheckInDebug("Exit CleanFiles")
+    End Sub
+
+#End Region
+
+#Region "Copy/Cut/Paste/Delete Support"
+    Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click, PasteButton.Click, PasteContextMenuItem.Click, PasteToolStripButton.Click
+        ' The screen is cleared before the clipboard is read, so an empty clipboard still leaves
+        ' an empty input box.
+        ClearScreen()
+
+        TextToAnalyzeRTB.Text = Clipboard.GetText
+        ' When the clipboard holds no text, nothing is written or flagged below; only the cursor
+        ' reset and repaint still run.
+        TextToAnalyzeRTB.Text = InsertCarriageReturn(TextToAnalyzeRTB.Text)
+        If TextToAnalyzeRTB.Text <> String.Empty Then
+            WriteTextFile(TextToAnalyzeRTB.Text)
+            ' Marks the text as pasted and leaves analysis mode so a fresh analysis can run on it.
+            userpasted = True
+            entered_Analysis = False
+            ReportTabControl.SelectedTab = InputPage
+        End If
+        SetWaitCursor(False)
+        Refresh()
+    End Sub
+
+    Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Paste is enabled only when the clipboard holds text; copy only when some text is
+        ' selected.
+        PasteToolStripMenuItem.Enabled = (Clipboard.GetText <> String.Empty)
+        PasteToolStripButton.Enabled = PasteContextMenuItem.Enabled
+        CopyToolStripMenuItem.Enabled = (TextToAnalyzeRTB.SelectionLength > 0)
+    End Sub
+
+    Private Sub CopyPasteContextMenu_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CopyPasteContextMenu.Opening
+        PasteContextMenuItem.Enabled = (Clipboard.GetText <> String.Empty)
+        ' The toolbar paste button follows the context menu's paste state.
+        PasteToolStripButton.Enabled = PasteContextMenuItem.Enabled
+        CopyContextMenuItem.Enabled = (TextToAnalyzeRTB.SelectionLength > 0)
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click, CopyContextMenuItem.Click
+        ' Relies on the copy items being enabled only while SelectionLength > 0, because
+        ' Clipboard.SetText rejects an empty string.
+        Clipboard.SetText(TextToAnalyzeRTB.Text.Substring(TextToAnalyzeRTB.SelectionStart, TextToAnalyzeRTB.SelectionLength))
+    End Sub
+
+#End Region
+
+#Region "Menu Actions"
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
+        ' Print preview is offered only when an analysis file is loaded.
+        If CurAnalysisFile IsNot Nothing Then
+            RightWriteBrowser.ShowPrintPreviewDialog()
+        Else
+            ShowMessage("There is nothing to print!")
+        End If
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If Not isAnalyzed Then
+            MsgBox("There is no analysis to save!")
+        Else
+            ReportTabControl.SelectedTab = InputPage
+
+            Dim saveFileAs As New SaveFileDialog
+
+            ' The suggested name is the day, abbreviated month name and year with the .rwa
+            ' extension; the user may still change it.
+            saveFileAs.FileName = "Analysis - " & Format(Today(), "dd-MMM-yyy") & ".rwa"
+            saveFileAs.Filter = AnalysisFileFilter
+
+            If saveFileAs.ShowDialog() = DialogResult.OK Then
+                SaveAnalysisFile(saveFileAs.FileName)
+
+                ' The save dialog can change the process working directory, so it is set back to
+                ' AppPath for later relative paths.
+                My.Computer.FileSystem.CurrentDirectory = AppPath
+            End If
+        End If
+    End Sub
+
+    Private Sub SaveAnalysisFile(ByVal filename As String)
+        UpdateStatus("Exporting data to " & filename & "...")
+        With New AnalysisFile
+            .Text = TextToAnalyze
+
+            ' On 64-bit the Analysis and Results reports are saved as empty strings, so only Text,
+            ' Style and Correction carry content there.
+            If (Not RunningOn64Bit()) Then
+                .Analysis = RightWriteBrowser.DocumentText
+                .Results = ResultsBrowser.DocumentText
+            Else
+                .Analysis = String.Empty
+                .Results = String.Empty
+            End If
+
+            .Style = AnalysisStyle.Text
+            .Correction = LTBrowser.DocumentText
+
+            ' Any existing file is removed permanently, not sent to the Recycle Bin, before
+            ' saving; a dialog appears only if the delete fails.
+            If My.Computer.FileSystem.FileExists(filename) Then
+                My.Computer.FileSystem.DeleteFile(filename, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+            End If
+
+            .Save(filename)
+        End With
+        UpdateStatus("Ready")
+
+    End Sub
+
+    ''' <summary>
+    ''' Restores the normal cursor and controls, leaves analysis mode and sets CanceledProcessing.
+    ''' </summary>
+    Public Sub EndAnalysis()
+        SetWaitCursor(False)
+
+        EnableControls(True)
+        entered_Analysis = False
+        CanceledProcessing = True
+        Refresh()
+    End Sub
+
+#End Region
+
+End Class
