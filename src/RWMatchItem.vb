@@ -318,7 +318,7 @@ Public Class RWMatchItem
     ''' Both XML files are reread on every call, outside the Try, so load errors reach the
     ''' caller. Errors while building show a message box and yield an empty string.
     ''' </summary>
-    Public ReadOnly Property Html(ByVal Browser As WebBrowser) As String
+    Default Public ReadOnly Property Html(ByVal Browser As WebBrowser) As String
         Get
             XmlMsgDs = New DataSet()
             XmlMsgDs.ReadXml(xmlCodeFile)

@@ -67,7 +67,7 @@ Partial Public Class RightWriterForm
         Refresh()
     End Sub
 
-    Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditToolStripMenuItem.Click
         ' Paste is enabled only when the clipboard holds text; copy only when some text is
         ' selected.
         PasteToolStripMenuItem.Enabled = (Clipboard.GetText <> String.Empty)
@@ -80,6 +80,24 @@ Partial Public Class RightWriterForm
         ' The toolbar paste button follows the context menu's paste state.
         PasteToolStripButton.Enabled = PasteContextMenuItem.Enabled
         CopyContextMenuItem.Enabled = (TextToAnalyzeRTB.SelectionLength > 0)
+    End Sub
+
+    Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click, SelectAllContextItem.Click
+        TextToAnalyzeRTB.SelectAll()
+    End Sub
+
+    Private Sub FindOnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindOnToolStripMenuItem.Click
+        FindNext(InputBox("Find what:", Text))
+    End Sub
+
+    ''' <summary>
+    ''' Selects the next match of findText after the current selection, or says there is none.
+    ''' </summary>
+    Public Sub FindNext(ByVal findText As String)
+        If findText = String.Empty Then Exit Sub
+        If TextToAnalyzeRTB.Find(findText, TextToAnalyzeRTB.SelectionStart + TextToAnalyzeRTB.SelectionLength, RichTextBoxFinds.None) < 0 Then
+            MessageBox.Show("""" & findText & """ was not found.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click, CopyContextMenuItem.Click
@@ -128,6 +146,82 @@ Partial Public Class RightWriterForm
         End If
     End Sub
 
+    Private Sub FileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileToolStripMenuItem.Click
+        ' Save needs an analysis; printing is offered when an analysis file is loaded.
+        SaveToolStripMenuItem.Enabled = isAnalyzed
+        PrintToolStripMenuItem.Enabled = (CurAnalysisFile IsNot Nothing)
+        PrintSummaryReportToolStripMenuItem.Enabled = PrintToolStripMenuItem.Enabled
+        PrintGrammarCorrectionReportToolStripMenuItem.Enabled = PrintToolStripMenuItem.Enabled
+    End Sub
+
+    Private Sub PrintSummaryReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintSummaryReportToolStripMenuItem.Click, PrintGrammarCorrectionReportToolStripMenuItem.Click
+        If CurAnalysisFile Is Nothing Then
+            ShowMessage("There is nothing to print!")
+        ElseIf sender Is PrintSummaryReportToolStripMenuItem Then
+            ResultsBrowser.ShowPrintPreviewDialog()
+        Else
+            LTBrowser.ShowPrintPreviewDialog()
+        End If
+    End Sub
+
+    Private Sub ShowHtmlToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowHtmlToolStripMenuItem.Click, ShowSummaryCode.Click
+        Dim page As WebBrowser = If(sender Is ShowSummaryCode, ResultsBrowser, RightWriteBrowser)
+        Dim viewer As New Form With {.Text = "Html - " & Text, .Size = New Size(640, 480)}
+        viewer.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .Text = page.DocumentText})
+        viewer.ShowDialog(Me)
+    End Sub
+
+    Private Sub OpenAnalysisFileMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenAnalysisFileMenuItem.Click, OpenAnalysisReport.Click
+        Dim openFile As New OpenFileDialog
+        openFile.Title = "Open analysis report"
+        openFile.Filter = AnalysisFileFilter
+        If openFile.ShowDialog() = DialogResult.OK Then
+            OpenAnalysisFile(openFile.FileName)
+            ' As after saving, later relative paths resolve against AppPath again.
+            My.Computer.FileSystem.CurrentDirectory = AppPath
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Brings back what SaveAnalysisFile stored: the text, the three report pages and the style.
+    ''' </summary>
+    Public Sub OpenAnalysisFile(ByVal filename As String)
+        UpdateStatus("Importing data from " & filename & "...")
+        Try
+            CurAnalysisFile = New AnalysisFile(filename)
+        Catch ex As Exception
+            UpdateStatus("Ready")
+            MessageBox.Show(filename & " is not a RightWriter analysis report!" & vbCrLf & "(" & ex.Message & ")", Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        ' Setting DocumentText is a navigation, which StopAllNavigation would cancel.
+        StopAllNavigation = False
+        TextToAnalyzeRTB.Text = CurAnalysisFile.Text
+        RightWriteBrowser.DocumentText = CurAnalysisFile.Analysis
+        ResultsBrowser.DocumentText = CurAnalysisFile.Results
+        LTBrowser.DocumentText = CurAnalysisFile.Correction
+        AnalysisStyle.Text = CurAnalysisFile.Style
+        StopAllNavigation = True
+        ResultsGenerated = True
+        isAnalyzed = True
+        UpdateStatus("Ready")
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        Dim options As New PropertyPages
+        options.ShowDialog(Me)
+        ShowSettings()
+    End Sub
+
+    Private Sub SetReportFontToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetReportFontToolStripMenuItem.Click
+        Dim fontBox As New FontDialog
+        fontBox.Font = My.Settings.BodyFont
+        If fontBox.ShowDialog() = DialogResult.OK Then
+            My.Settings.BodyFont = fontBox.Font
+            My.Settings.Save()
+        End If
+    End Sub
+
     Private Sub SaveAnalysisFile(ByVal filename As String)
         UpdateStatus("Exporting data to " & filename & "...")
         With New AnalysisFile
@@ -135,7 +229,7 @@ Partial Public Class RightWriterForm
 
             ' On 64-bit the Analysis and Results reports are saved as empty strings, so only Text,
             ' Style and Correction carry content there.
-            If (Not RunningOn64Bit()) Then
+            If (Not My.Application.RunningOnNT64) Then
                 .Analysis = RightWriteBrowser.DocumentText
                 .Results = ResultsBrowser.DocumentText
             Else

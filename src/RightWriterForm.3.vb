@@ -11,6 +11,155 @@ Partial Public Class RightWriterForm
     Private ReadOnly DataPath As String
     Private ReadOnly AllCodesPattern As String
 
+    Public Sub New()
+        InitializeComponent()
+        AppPath = Application.StartupPath & DirectorySeparatorChar
+        DataPath = GetTempPath() & "Rw5-Tmp"
+        AllCodesPattern = "(.*\^*<{2}\*..*>>\^*.*|.*<{2}\*..*>{2}.*)"
+        AnalysisFileFilter = "RightWriter Analysis Report (*.rwa)|*.rwa"
+        TextFilter = "Text files (*.txt)|*.txt|All files (*.*)|*.*"
+        xmlCodeFile = AppPath & "CodeDescriptions.xml"
+        xmlRulesFile = AppPath & "GrammarRules.xml"
+        SummaryTemplate = "<html>" & vbCrLf & "<head><title>RightWriter 5.0 Summary</title></head>" & vbCrLf &
+            "<body style=""font-family:" & My.Settings.BodyFont.Name & """>" & vbCrLf & "<h3>Analysis Summary</h3>"
+        XmlMsgDs = New DataSet()
+        XmlMsgDs.ReadXml(xmlCodeFile)
+        XmlMsgBs = New BindingSource(XmlMsgDs, "Codes")
+        XmlRulesDs = New DataSet()
+        XmlRulesDs.ReadXml(xmlRulesFile)
+        XmlRulesBs = New BindingSource(XmlRulesDs, "Rules")
+        WordDictionary.DictionaryFolder = Application.StartupPath
+        WordVersionInstalled.Text = My.Application.MSWordVersion
+        ShowSettings()
+        ClientSize = My.Settings.MySize
+        WindowState = My.Settings.MyWindowState
+        EnableControls(True)
+    End Sub
+
+    ''' <summary>
+    ''' The status bar's spelling and grammar languages and analysis style, from the settings.
+    ''' </summary>
+    Private Sub ShowSettings()
+        SpellingLanguageText.Text = My.Settings.SpellCheckLanguage
+        GrammarLanguageText.Text = My.Settings.LanguageToolLanguage
+        SetAnalysisStyle()
+    End Sub
+
+    Public Sub SetAnalysisStyle()
+        If My.Settings.TechnicalIsChecked Then
+            AnalysisStyle.Text = "Technical"
+        ElseIf My.Settings.FictionIsChecked Then
+            AnalysisStyle.Text = "Fiction"
+        Else
+            AnalysisStyle.Text = "General Public"
+        End If
+    End Sub
+
+    Public Sub SetWaitCursor(ByVal waiting As Boolean)
+        Cursor = If(waiting, Cursors.WaitCursor, Cursors.Default)
+    End Sub
+
+    ''' <summary>
+    ''' Enables the action controls and disables Stop, or the other way round while an analysis runs.
+    ''' </summary>
+    Private Sub EnableControls(ByVal enable As Boolean)
+        For Each item As ToolStripItem In New ToolStripItem() {PasteToolStripMenuItem, PasteContextMenuItem, PasteToolStripButton,
+                AnalyzeToolStripMenuItem, AnalyzeToolStripButton, ClearToolStripMenuItem, ClearToolStripButton, OpenToolStripButton,
+                OpenTextFileToolStripMenuItem, OpenAnalysisFileMenuItem, SaveToolStripMenuItem}
+            item.Enabled = enable
+        Next
+        For Each item As Control In New Control() {PasteButton, AnalyzeButton, ClearButton, ReportTabControl}
+            item.Enabled = enable
+        Next
+        StopButton.Enabled = Not enable
+    End Sub
+
+    Public ReadOnly Property TextToAnalyze As String
+        Get
+            Return TextToAnalyzeRTB.Text
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Writes the engine's input, test.txt in DataPath, and points the folder watchers there.
+    ''' </summary>
+    Public Sub WriteTextFile(ByVal text As String)
+        My.Computer.FileSystem.CreateDirectory(DataPath)
+        DataFolderFilesMonitor.Path = DataPath
+        DataFolderMonitor.Path = DataPath
+        File.WriteAllText(DataPath & "\test.txt", text)
+    End Sub
+
+    Public Function DoSearch(ByVal stringtotest As String, ByVal pattern As String) As MatchCollection
+        Return New RWMatchItem(0).DoSearch(stringtotest, pattern)
+    End Function
+
+    ''' <summary>
+    ''' Removes the temporary folder DataPath with all it holds.
+    ''' </summary>
+    Public Sub DoShutdown()
+        If Directory.Exists(DataPath) Then Directory.Delete(DataPath, True)
+    End Sub
+
+    ''' <summary>
+    ''' Reads right.exe's test.out: the report goes to the Analysis Results tab and the figures after
+    ''' the SUMMARY line to the Summary Page, the FK and FOG lines in their colours.
+    ''' </summary>
+    Public Sub ContinueProcessing()
+        Dim outFile As String = DataPath & "\test.out"
+        Dim output As String = If(File.Exists(outFile), File.ReadAllText(outFile), String.Empty)
+        If output.Trim = String.Empty Then
+            MessageBox.Show("The analysis engine gave no results!", Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        BuildAnalysisHTML(output)
+        If CanceledProcessing Then Exit Sub
+        Dim summary As String = SummaryTemplate
+        For Each line As String In output.Substring(output.IndexOf("<<** SUMMARY **>>") + 17).Split(New Char() {ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim code As String = Regex.Match(line, "\((FK|FOG)\)").Groups(1).Value
+            summary &= vbCrLf & "<p" & If(code = "", "", " style=""color: " & GetColor(code) & """") & ">" & Web.HttpUtility.HtmlEncode(line) & "</p>"
+        Next
+        SaveAndDisplaySummary(summary, DataPath & "\summary.htm")
+        ResultsGenerated = True
+        isAnalyzed = True
+        StopAllNavigation = True
+    End Sub
+
+    ''' <summary>
+    ''' The report's "#ShowSummary" link opens the Summary Page; while StopAllNavigation is set the
+    ''' pages stay as they are.
+    ''' </summary>
+    Private Sub Browser_Navigating(ByVal sender As Object, ByVal e As WebBrowserNavigatingEventArgs) _
+        Handles RightWriteBrowser.Navigating, ResultsBrowser.Navigating, LTBrowser.Navigating
+        If e.Url.ToString.EndsWith("#ShowSummary") Then
+            ReportTabControl.SelectedTab = SummaryPage
+            e.Cancel = True
+        ElseIf StopAllNavigation Then
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub StopButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StopButton.Click
+        EndAnalysis()
+    End Sub
+
+    Private Sub InputPage_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles InputPage.Enter
+        TextToAnalyzeRTB.Focus()
+    End Sub
+
+    Private Sub ReportPage_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles HTMLPage.Enter, SummaryPage.Enter
+        If Not ResultsGenerated Then RightWriterSP.Text = "No analysis to show yet: paste or open a text and press Analyze."
+    End Sub
+
+    Private Sub DataFolderMonitor_Created(ByVal sender As Object, ByVal e As FileSystemEventArgs) _
+        Handles DataFolderFilesMonitor.Created, DataFolderMonitor.Created
+        UpdateStatus("Created " & e.Name)
+    End Sub
+
+    Private Sub OpenToolStripButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenToolStripButton.Click
+        ShowOpenFileContextMenu(RightWriterMainToolStrip.PointToScreen(New Point(OpenToolStripButton.Bounds.Left, OpenToolStripButton.Bounds.Bottom)))
+    End Sub
+
 
     ' ReSharper disable once InconsistentNaming
     Private Sub AnalyzeButton_Click(ByVal sender As Object, ByVal e As EventArgs) _
@@ -44,7 +193,7 @@ Partial Public Class RightWriterForm
         My.Application.DoEvents()
     End Sub
 
-    Private Sub Analyze1()
+    Private Sub Analyze2()
         ' Each Replace works on the result of the one before, so the order matters: "a , b" is
         ' already "a,  b" after this line.
         TextToAnalyzeRTB.Text = TextToAnalyzeRTB.Text.Replace(" ,", ", ")
@@ -121,6 +270,7 @@ Partial Public Class RightWriterForm
         Dim p As New Process
         LoadFiles()
         LoadDictionaries()
+        WriteTextFile(TextToAnalyze)
         p.StartInfo.WorkingDirectory = DataPath
         p.StartInfo.FileName = "right.exe"
         p.StartInfo.Arguments = "test.txt test.out /B"
@@ -155,7 +305,7 @@ Partial Public Class RightWriterForm
         EnableControls(False)
         UpdateStatus("Clearing...")
         TextToAnalyzeRTB.Text = String.Empty
-        If Not RunningOn64Bit() Then
+        If Not My.Application.RunningOnNT64 Then
             EnableControls(True)
             StopAllNavigation = False
             ResultsBrowser.AllowNavigation = True
@@ -493,7 +643,7 @@ Partial Public Class RightWriterForm
 
 
     ' ReSharper disable once InconsistentNaming
-    Private Sub RightWriterForm_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub RightWriterForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Set first so work still in progress can see that the form is closing.
         CanceledProcessing = True
         Refresh()
@@ -549,12 +699,12 @@ Partial Public Class RightWriterForm
         CheckInDebug("Exit FormClosing event...")
     End Sub
 
-    Private Sub RightWriterForm_HelpRequested(sender As Object, hlpevent As HelpEventArgs)
+    Private Sub RightWriterForm_HelpRequested(sender As Object, hlpevent As HelpEventArgs) Handles Me.HelpRequested
 
         ShowHelp()
     End Sub
 
-    Private Sub RightWriterForm_HelpButtonClicked(sender As Object, e As CancelEventArgs)
+    Private Sub RightWriterForm_HelpButtonClicked(sender As Object, e As CancelEventArgs) Handles Me.HelpButtonClicked
 
         ShowHelp()
     End Sub

@@ -73,6 +73,26 @@ Partial Public Class RightWriterForm
         End If
     End Function
 
+    Private Sub SpellCheckButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpellCheckButton.Click
+        UpdateStatus("Checking spelling...")
+        Speller.Text = TextToAnalyze
+        Speller.SpellCheck()
+        TextToAnalyzeRTB.Text = Speller.Text
+        RightWriterSP.Text = "Spelling checked and corrected."
+    End Sub
+
+    Private Sub RunMSWordButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RunMSWordButton.Click
+        UpdateStatus("Checking grammar and spelling with MS Word...")
+        Dim WordApp As New Word.Application
+        Dim WordDoc As Word.Document = WordApp.Documents.Add()
+        WordDoc.Content.Text = TextToAnalyze
+        WordDoc.CheckGrammar()
+        TextToAnalyzeRTB.Text = WordDoc.Content.Text
+        WordDoc.Close(False)
+        WordApp.Quit()
+        RightWriterSP.Text = "MS Word grammar and spelling check done."
+    End Sub
+
     Private Sub ShowOpenFileContextMenu(ByVal pt As Point)
         OpenFileContextMenu.Show(pt)
     End Sub

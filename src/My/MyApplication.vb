@@ -4,7 +4,7 @@ Namespace My
 
     Partial Class MyApplication
 
-        Private ReadOnly DataPath As String = "C:\Rw5-Tmp"
+        Private ReadOnly DataPath As String = System.IO.Path.GetTempPath() & "Rw5-Tmp"
         Private ReadOnly WordNotInstalled As String = "Not Installed!"
         Private ReadOnly MinimumAllowedWordVersion As Integer = 10
         Private ReadOnly Title As String = "RightWriter® - Grammar Analysis Tool www.product-site.example (Shareware Version)"
