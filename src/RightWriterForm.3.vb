@@ -272,7 +272,7 @@ Partial Public Class RightWriterForm
         LoadDictionaries()
         WriteTextFile(TextToAnalyze)
         p.StartInfo.WorkingDirectory = DataPath
-        p.StartInfo.FileName = "right.exe"
+        p.StartInfo.FileName = AppPath & "right.exe"
         p.StartInfo.Arguments = "test.txt test.out /B"
         p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         p.StartInfo.RedirectStandardInput = False 'Default

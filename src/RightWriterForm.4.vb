@@ -561,6 +561,8 @@ Partial Public Class RightWriterForm
             If message.ToLower <> "ready" Then message += "...(working)"
             RightWriterSP.Text = message
             Me.Refresh()
+            ' Lets Stop (or Esc) be pressed while a report is built.
+            My.Application.DoEvents()
         Catch ex As Exception
             MessageBox.Show(ex.Message + vbCrLf + ex.StackTrace + vbCrLf + "[" + ex.GetType().ToString + "]", Me.Text, _
                MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)

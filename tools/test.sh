@@ -8,7 +8,7 @@ dotnet build tests/RightWriter.Tests
 log=$(mktemp)
 cd tests/RightWriter.Tests/bin/Debug/net48
 status=0
-MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit xvfb-run -a ../../../../../tools/mono32.sh \
+MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit timeout 1200 xvfb-run -a ../../../../../tools/mono32.sh \
     xunit.console.exe RightWriter.Tests.dll "$@" 2>&1 | tee "$log" || status=$?
 # xunit's summary as the plain closing line: "N passed, N failed".
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$log" |

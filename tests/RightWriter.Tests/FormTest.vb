@@ -33,15 +33,16 @@ End Class
 
 ''' <summary>
 ''' Answers the dialogs that a handler opens, one step each, as a user would: "Button" clicks the
-''' button, "Button:text" first types the text into the dialog's first text field. The titles of
-''' the dialogs answered are kept in Seen.
+''' button (or radio button), "Button:text" first types the text into the dialog's first field
+''' that takes typing; a dialog with no such button is closed. Seen keeps each dialog's title and the text of
+''' its first text field.
 ''' </summary>
 Friend Class DialogAnswerer
     Implements IDisposable
 
     Private WithEvents Ticker As New Timer With {.Interval = 100}
     Private ReadOnly Steps As Queue(Of String)
-    Friend ReadOnly Seen As New List(Of String)
+    Friend ReadOnly Seen As New List(Of String())
 
     Friend Sub New(ParamArray steps() As String)
         Me.Steps = New Queue(Of String)(steps)
@@ -51,10 +52,12 @@ Friend Class DialogAnswerer
     Private Sub Ticker_Tick(sender As Object, e As EventArgs) Handles Ticker.Tick
         For Each dialog As Form In Application.OpenForms
             If dialog.Modal AndAlso dialog.Visible AndAlso Steps.Count > 0 Then
-                Seen.Add(dialog.Text)
                 Dim parts() As String = Steps.Dequeue().Split(New Char() {":"c}, 2)
-                If parts.Length = 2 Then Find(Of Control)(dialog, Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).Text = parts(1)
-                Find(Of Button)(dialog, Function(b) b.Text.Replace("&", "") = parts(0)).PerformClick()
+                Dim field As Control = Find(Of Control)(dialog, Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)
+                Seen.Add(New String() {dialog.Text, field?.Text})
+                If parts.Length = 2 Then field.Text = parts(1)
+                Dim button As Object = Find(Of ButtonBase)(dialog, Function(b) b.Text.Replace("&", "") = parts(0))
+                If button Is Nothing Then dialog.Close() Else button.PerformClick()
                 Exit For
             End If
         Next
