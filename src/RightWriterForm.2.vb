@@ -95,8 +95,12 @@ Partial Public Class RightWriterForm
     ''' </summary>
     Public Sub FindNext(ByVal findText As String)
         If findText = String.Empty Then Exit Sub
-        If TextToAnalyzeRTB.Find(findText, TextToAnalyzeRTB.SelectionStart + TextToAnalyzeRTB.SelectionLength, RichTextBoxFinds.None) < 0 Then
+        Dim found As Integer = TextToAnalyzeRTB.Find(findText, TextToAnalyzeRTB.SelectionStart + TextToAnalyzeRTB.SelectionLength, RichTextBoxFinds.None)
+        If found < 0 Then
             MessageBox.Show("""" & findText & """ was not found.", Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Else
+            ' Mono's Find gives the place without selecting it.
+            TextToAnalyzeRTB.Select(found, findText.Length)
         End If
     End Sub
 

@@ -34,7 +34,7 @@ End Class
 ''' <summary>
 ''' Answers the dialogs that a handler opens, one step each, as a user would: "Button" clicks the
 ''' button (or radio button), "Button:text" first types the text into the dialog's first field
-''' that takes typing; a dialog with no such button is closed. Seen keeps each dialog's title and the text of
+''' that takes typing (or picks it in a list); a dialog with no such button is closed. Seen keeps each dialog's title and the text of
 ''' its first text field.
 ''' </summary>
 Friend Class DialogAnswerer
@@ -53,9 +53,14 @@ Friend Class DialogAnswerer
         For Each dialog As Form In Application.OpenForms
             If dialog.Modal AndAlso dialog.Visible AndAlso Steps.Count > 0 Then
                 Dim parts() As String = Steps.Dequeue().Split(New Char() {":"c}, 2)
-                Dim field As Control = Find(Of Control)(dialog, Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)
+                Dim field As Control = Find(Of Control)(dialog, Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ListBox OrElse
+                    TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)
                 Seen.Add(New String() {dialog.Text, field?.Text})
-                If parts.Length = 2 Then field.Text = parts(1)
+                If parts.Length = 2 AndAlso TypeOf field Is ListBox Then
+                    CType(field, ListBox).SelectedIndex = CType(field, ListBox).FindStringExact(parts(1))
+                ElseIf parts.Length = 2 Then
+                    field.Text = parts(1)
+                End If
                 Dim button As Object = Find(Of ButtonBase)(dialog, Function(b) b.Text.Replace("&", "") = parts(0))
                 If button Is Nothing Then dialog.Close() Else button.PerformClick()
                 Exit For
