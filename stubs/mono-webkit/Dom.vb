@@ -44,13 +44,10 @@ Namespace Mono.WebKit
             Written = True
         End Sub
 
-        Public Property Title As String
+        Public ReadOnly Property Title As String
             Get
                 Return Regex.Match(Html, "<title[^>]*>(.*?)</title>", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value.Trim()
             End Get
-            Set(value As String)
-                Html = Regex.Replace(Html, "(<title[^>]*>).*?(</title>)", Function(m) m.Groups(1).Value & Elem.Escape(value) & m.Groups(2).Value, RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-            End Set
         End Property
     End Class
 
@@ -139,12 +136,6 @@ Namespace Mono.WebKit
                 If IsRoot Then Page.Html = value Else Outer = value
             End Set
         End Property
-
-        ''' <summary>The child's markup is added to this element's (a copy, not a live tree).</summary>
-        Public Function AppendChild(child As IElement) As IElement
-            InnerHTML &= child.OuterHTML
-            Return child
-        End Function
     End Class
 
 End Namespace

@@ -89,9 +89,7 @@ Namespace Mono.WebKit
         Public Sub Go(url As String, flags As LoadFlags)
             Go(url)
         End Sub
-        Public Sub Home()
-            Go("about:blank")
-        End Sub
+        ' WebBrowser.Refresh (also when the control is shown) clears the ready flag and reloads.
         Public Sub Reload()
             Go(Page.Url)
         End Sub

@@ -16,6 +16,7 @@ Public Class AnalysisTests
         Assert.Matches("<SPAN[^>]*>the the</SPAN>", report)
         Assert.Matches("<SPAN[^>]*>in order to</SPAN>", report)
         Assert.Contains("* Style: PASSIVE VOICE: was written *", report)
+        Assert.Contains("* Usage: Wordy phrase: in order to *", report)
         Assert.Contains("LONG SENTENCE", report)
         Assert.Contains("href=""#ShowSummary""", report)
         Dim summary As String = Form.ResultsBrowser.DocumentText

@@ -13,7 +13,7 @@ Public MustInherit Class FormTest
     Protected ReadOnly DataPath As String = Path.GetTempPath() & "Rw5-Tmp"
 
     Protected Sub New()
-        Settings.Reset()
+        DefaultSettings()
         Form = New RightWriterForm
         Form.Show()
         Application.DoEvents()
@@ -21,7 +21,17 @@ Public MustInherit Class FormTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
-        Settings.Reset()
+        DefaultSettings()
+        Settings.Save()
+    End Sub
+
+    ''' <summary>Every setting back at its default (Mono's Settings.Reset keeps what was saved).</summary>
+    Private Sub DefaultSettings()
+        For Each setting As Configuration.SettingsProperty In Settings.Properties
+            If setting.DefaultValue IsNot Nothing Then
+                Settings(setting.Name) = ComponentModel.TypeDescriptor.GetConverter(setting.PropertyType).ConvertFromInvariantString(CStr(setting.DefaultValue))
+            End If
+        Next
     End Sub
 
     ''' <summary>Types a text into the box and runs Analyze as the button does.</summary>
