@@ -44,8 +44,8 @@ End Class
 ''' <summary>
 ''' Answers the dialogs that a handler opens, one step each, as a user would: "Button" clicks the
 ''' button (or radio button), "Button:text" first types the text into the dialog's first field
-''' that takes typing (or picks it in a list); a dialog with no such button is closed. Seen keeps each dialog's title and the text of
-''' its first text field.
+''' that takes typing (or picks it in a list); a dialog with no such button is closed. Seen keeps
+''' each dialog's title and the text of that field.
 ''' </summary>
 Friend Class DialogAnswerer
     Implements IDisposable
