@@ -9,9 +9,6 @@ Namespace NetSpell.SpellChecker
     Public Class Spelling
         Inherits Component
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub

@@ -10,20 +10,16 @@ Namespace NetSpell.SpellChecker.Dictionary
         Private words As WordList
         Private userWords As HashSet(Of String)
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub
 
         Public Property DictionaryFolder As String = String.Empty
-        Public Property DictionaryFile As String = "en_US.dic"
         Public Property UserFile As String = String.Empty
 
         Private Sub Initialize()
             If words IsNot Nothing Then Return
-            Dim dic As String = Path.Combine(DictionaryFolder, DictionaryFile)
+            Dim dic As String = Path.Combine(DictionaryFolder, "en_US.dic")
             words = WordList.CreateFromFiles(dic, Path.ChangeExtension(dic, ".aff"))
             Dim user As String = Path.Combine(DictionaryFolder, UserFile)
             userWords = New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
