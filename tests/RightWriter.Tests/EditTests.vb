@@ -56,8 +56,8 @@ Public Class SpellingTests
     End Sub
 End Class
 
-''' <summary>Help and closing: the manual, the about box, and what Exit saves and removes.</summary>
-Public Class HelpAndExitTests
+''' <summary>Help: the manual and the about box.</summary>
+Public Class HelpTests
     Inherits FormTest
 
     <Fact>
@@ -65,7 +65,7 @@ Public Class HelpAndExitTests
         Assert.True(File.Exists(Path.Combine(Application.StartupPath, "RightWriter-Manual.pdf")))
         Using answer As New DialogAnswerer("No")
             Form.ReadMeToolStripMenuItem.PerformClick()
-            ' This machine has no PDF viewer: the program's own message appears.
+            ' Mono's Process.Start on a document fails: the program's own message appears.
             Assert.Equal("Adobe Acrobat Reader required!", answer.Seen.Single()(0))
         End Using
     End Sub
@@ -77,15 +77,57 @@ Public Class HelpAndExitTests
             Assert.StartsWith("About RightWriter(Valid until:", answer.Seen.Single()(0))
         End Using
     End Sub
+End Class
+
+''' <summary>
+''' Exit and the next start. Each start runs RightWriter.exe in a domain of its own, as a start from
+''' its folder does: Mono's settings provider takes the defaults from the started program's config file.
+''' </summary>
+Public Class ExitTests
 
     <Fact>
-    Public Sub ExitSavesTheSizeForTheNextStartAndRemovesTheTemporaryFiles()
-        Form.ClientSize = New Size(640, 420)
-        Form.WriteTextFile("Some text.")
-        Form.ExitToolStripMenuItem.PerformClick()
-        Assert.False(Directory.Exists(DataPath))
-        Using nextStart As New RightWriterForm
-            Assert.Equal(New Size(640, 420), nextStart.ClientSize)
-        End Using
+    Public Sub ExitSavesTheSettingsForTheNextStartAndRemovesTheTemporaryFiles()
+        Start(AddressOf ResizeAndExit)
+        Assert.False(Directory.Exists(Path.GetTempPath() & "Rw5-Tmp"))
+        Dim nextStart As AppDomain = Start(AddressOf ReadAndExit)
+        Assert.Equal(New Size(640, 420), nextStart.GetData("ClientSize"))
+        ' Settings that were never changed keep their defaults.
+        Assert.Equal(Color.Red, nextStart.GetData("StyleColor"))
+        Assert.Equal("English:EN", nextStart.GetData("GrammarLanguage"))
+    End Sub
+
+    ''' <summary>Starts the program and runs work in its domain, which ends by closing the program.</summary>
+    Private Shared Function Start(ByVal work As CrossAppDomainDelegate) As AppDomain
+        Dim domain As AppDomain = AppDomain.CreateDomain("RightWriter", Nothing, Application.StartupPath, Nothing, False)
+        Dim program As New Threading.Thread(Sub() domain.ExecuteAssembly(Path.Combine(Application.StartupPath, "RightWriter.exe")))
+        program.Start()
+        domain.DoCallBack(work)
+        program.Join()
+        Return domain
+    End Function
+
+    Private Shared Function MainForm() As RightWriterForm
+        Do While Application.OpenForms.Count = 0
+            Threading.Thread.Sleep(100)
+        Loop
+        Return CType(Application.OpenForms(0), RightWriterForm)
+    End Function
+
+    Private Shared Sub ResizeAndExit()
+        Dim form As RightWriterForm = MainForm()
+        form.Invoke(Sub()
+                        form.ClientSize = New Size(640, 420)
+                        form.ExitToolStripMenuItem.PerformClick()
+                    End Sub)
+    End Sub
+
+    Private Shared Sub ReadAndExit()
+        Dim form As RightWriterForm = MainForm()
+        form.Invoke(Sub()
+                        AppDomain.CurrentDomain.SetData("ClientSize", form.ClientSize)
+                        AppDomain.CurrentDomain.SetData("StyleColor", RightWriter.My.MySettings.Default.StyleColor)
+                        AppDomain.CurrentDomain.SetData("GrammarLanguage", form.GrammarLanguageText.Text)
+                        form.ExitToolStripMenuItem.PerformClick()
+                    End Sub)
     End Sub
 End Class
