@@ -117,6 +117,7 @@ Public Class ExitTests
         Dim form As RightWriterForm = MainForm()
         form.Invoke(Sub()
                         form.ClientSize = New Size(640, 420)
+                        form.WriteTextFile("Some text.")
                         form.ExitToolStripMenuItem.PerformClick()
                     End Sub)
     End Sub
