@@ -11,10 +11,13 @@ Public Class PropertyPages
         Me.DialogResult = DialogResult.OK
         Me.Close()
         ' Close does not end this method on a modal dialog, so these lines still run. The three
-        ' style flags are stored here, not through bindings.
-        My.Settings.GeneralStyleChecked = GeneralPublic.Checked
-        My.Settings.TechnicalIsChecked = Technical.Checked
-        My.Settings.FictionIsChecked = Fiction.Checked
+        ' style flags are stored here, not through bindings, and only when a style is shown
+        ' checked, so the stored flags are kept when none is (see PropertyPages_Load).
+        If GeneralPublic.Checked Or Technical.Checked Or Fiction.Checked Then
+            My.Settings.GeneralStyleChecked = GeneralPublic.Checked
+            My.Settings.TechnicalIsChecked = Technical.Checked
+            My.Settings.FictionIsChecked = Fiction.Checked
+        End If
         My.Settings.Save()
     End Sub
 
@@ -41,8 +44,8 @@ Public Class PropertyPages
     End Sub
 
     Private Sub PropertyPages_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' When RunningOnNT64 is true, no style button starts checked, and OK then stores all three
-        ' flags as False.
+        ' When RunningOnNT64 is true, no style button starts checked, and OK then keeps the three
+        ' stored flags unless a style is chosen.
         If Not My.Application.RunningOnNT64() Then
             GeneralPublic.Checked = My.Settings.GeneralStyleChecked
             Fiction.Checked = My.Settings.FictionIsChecked

@@ -71,4 +71,21 @@ Public Class ReportFileTests
         Assert.Contains("font-size: 14pt;", Form.RightWriteBrowser.DocumentText)
         Assert.Contains("using Technical Analysis Method", Form.RightWriteBrowser.DocumentText)
     End Sub
+
+    <Fact>
+    Public Sub OptionsOnA64BitSystemKeepTheStoredStyle()
+        Settings.TechnicalIsChecked = True
+        Dim do64BitTest As Reflection.FieldInfo = GetType(RightWriter.My.MyApplication).GetField("Do64BitTest",
+            Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        do64BitTest.SetValue(RightWriter.My.MyProject.Application, True)
+        Try
+            Using answer As New DialogAnswerer("Apply and Close")
+                Form.ToolStripMenuItem2.PerformClick()
+            End Using
+        Finally
+            do64BitTest.SetValue(RightWriter.My.MyProject.Application, False)
+        End Try
+        Assert.True(Settings.TechnicalIsChecked)
+        Assert.Equal("Technical", Form.AnalysisStyle.Text)
+    End Sub
 End Class
