@@ -304,7 +304,7 @@ Public Class RWMatchItem
                 Dim Subs1 As String = cleanSub1.Trim(New Char() {" "c})
 
                 ' Have the substring - cycle thru the search and get the first one found (if find the cap, do not check anymore)
-                For Each sm As Match In DoSearch(SearchString, Subs1.Trim(New Char() {""""c}))
+                For Each sm As Match In DoSearch(SearchString, Regex.Escape(Subs1.Trim(New Char() {""""c})))
                     Return sm.Captures(0)
                 Next
             Next
@@ -525,7 +525,7 @@ Public Class RWMatchItem
 
     ''' <summary>
     ''' Order matters: the paragraph is wrapped first, then links, then flags. Each step runs
-    ''' over the HTML built so far, tags included.
+    ''' over the HTML built so far; flags mark only the text outside tags.
     ''' </summary>
     Private Function HighlightWords() As String
 
@@ -550,9 +550,9 @@ Public Class RWMatchItem
             Dim pattern As String = GetPattern(output, flg)
             ' Patterns shorter than two characters and HANGING flags are not highlighted.
             If (Not flg.Contains("HANGING") And pattern <> String.Empty And pattern.Length > 1) Then
-                ' Every occurrence of the pattern is replaced by the same span, so repeated
-                ' words share one tooltip id.
-                output = Regex.Replace(output, pattern, MakeSpan(flg, pattern, "para" & paraID & "ttip" & cnt))
+                ' Every occurrence of the words outside a tag is replaced by the same span, so
+                ' repeated words share one tooltip id.
+                output = Regex.Replace(output, Regex.Escape(pattern) & "(?![^<>]*>)", MakeSpan(flg, pattern, "para" & paraID & "ttip" & cnt))
             End If
         Next
 

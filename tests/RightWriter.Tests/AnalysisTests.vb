@@ -115,6 +115,13 @@ Public Class ReportRuleTests
     End Sub
 
     <Fact>
+    Public Sub AFlaggedWordIsMarkedInTheTextAndNotInTheMarkup()
+        Analyze("Add more color. color!")
+        Assert.Matches("<P name=""para1"" style=""background-color: AliceBlue"">Add more <SPAN[^>]*>color</SPAN>\. <SPAN[^>]*>color</SPAN>!",
+                       Form.RightWriteBrowser.DocumentText)
+    End Sub
+
+    <Fact>
     Public Sub AddressesBecomeLinksWhenTheOptionsSaySo()
         Settings.RecognizeURLS = True
         Settings.DetectEmailAddresses = True
