@@ -505,7 +505,7 @@ Public Class RWMatchItem
         End If
         Dim myspan As HtmlElement = BrowserObj.Document.CreateElement("SPAN")
         myspan.Id = TagIDNumber
-        myspan.Style = GetCodeStyle(codeid) & ";DISPLAY=none"
+        myspan.Style = GetCodeStyle(codeid) & ";DISPLAY:none"
         myspan.InnerHtml = CodeDesc
         Return myspan
 

@@ -412,7 +412,7 @@ Partial Public Class RightWriterForm
         End If
         Dim elmNewSpan As HtmlElement = RightWriteBrowser.Document.CreateElement("SPAN")
         elmNewSpan.Id = "span" & TagIDNumber.ToString
-        elmNewSpan.Style = GetCodeStyle(code) + ";DISPLAY=none"
+        elmNewSpan.Style = GetCodeStyle(code) + ";DISPLAY:none"
         elmNewSpan.InnerHtml = CodeMsg
         Return elmNewSpan
     End Function

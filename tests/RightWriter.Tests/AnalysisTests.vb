@@ -19,6 +19,8 @@ Public Class AnalysisTests
         Assert.Contains("* Usage: Wordy phrase: in order to *", report)
         Assert.Contains("LONG SENTENCE", report)
         Assert.Contains("href=""#ShowSummary""", report)
+        Assert.Matches("<SPAN id=""span\d+"" style=""[^""]*;DISPLAY:none"">A form of", report)
+        Assert.DoesNotContain("DISPLAY=none", report)
         Dim summary As String = Form.ResultsBrowser.DocumentText
         Assert.Contains("<p style=""color: Teal"">Flesch-Kincaid Grade Level (FK):", summary)
         Assert.Contains("<p style=""color: OrangeRed"">Fog Index (FOG):", summary)
