@@ -123,7 +123,7 @@ Partial Public Class RightWriterForm
                 CheckInDebug("':, \*>>' yielded empty string, check for  'replace, by'")
                 sc = GetSearchCapture(Source, m.Value, "replace", "by")
             End If
-            CheckInDebug("':, \*>>' yielded: " + sc.Value)
+            CheckInDebug("':, \*>>' yielded: " + sc?.Value)
         End If
         If sc Is Nothing Then
             sc = GetSearchCapture(Source, m.Value, "should", "be")
@@ -131,7 +131,7 @@ Partial Public Class RightWriterForm
             If sc.Value = String.Empty Then
                 sc = GetSearchCapture(Source, m.Value, "should", "be")
             End If
-            CheckInDebug("SearchCapture = " + sc.Value)
+            CheckInDebug("SearchCapture = " + sc?.Value)
         End If
         If sc Is Nothing Then
             sc = GetSearchCapture(Source, m.Value, "after", "\?")
@@ -139,7 +139,7 @@ Partial Public Class RightWriterForm
             If sc.Value = String.Empty Then
                 sc = GetSearchCapture(Source, m.Value, "after", "\?")
             End If
-            CheckInDebug("SearchCapture = " + sc.Value)
+            CheckInDebug("SearchCapture = " + sc?.Value)
         End If
 
         If sc Is Nothing Then
