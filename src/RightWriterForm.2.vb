@@ -71,7 +71,7 @@ Partial Public Class RightWriterForm
         ' Paste is enabled only when the clipboard holds text; copy only when some text is
         ' selected.
         PasteToolStripMenuItem.Enabled = (Clipboard.GetText <> String.Empty)
-        PasteToolStripButton.Enabled = PasteContextMenuItem.Enabled
+        PasteToolStripButton.Enabled = PasteToolStripMenuItem.Enabled
         CopyToolStripMenuItem.Enabled = (TextToAnalyzeRTB.SelectionLength > 0)
     End Sub
 

@@ -201,12 +201,15 @@ Partial Public Class RightWriterForm
         TextToAnalyzeRTB.Text = TextToAnalyzeRTB.Text.Replace(" .", ". ")
         TextToAnalyzeRTB.Text = TextToAnalyzeRTB.Text.Replace(" . ", ".  ")
         ResultsGenerated = False
-        ' Deleting a file that does not exist throws; the empty Catch lets analysis go on without
+        ' Deleting a file that does not exist throws; the empty Catches let analysis go on without
         ' earlier results.
         Try
 
             My.Computer.FileSystem.DeleteFile(DataPath & "\test.htm", FileIO.UIOption.OnlyErrorDialogs,
                                               FileIO.RecycleOption.DeletePermanently)
+        Catch ex As Exception
+        End Try
+        Try
             My.Computer.FileSystem.DeleteFile(DataPath & "\summary.htm", FileIO.UIOption.OnlyErrorDialogs,
                                               FileIO.RecycleOption.DeletePermanently)
         Catch ex As Exception

@@ -50,7 +50,7 @@ Namespace My
                 If inDebug Then
                     MessageBox.Show("Checking for " & My.Computer.FileSystem.CombinePath(Me.Info.DirectoryPath, fn) &
                                     ":found=" &
-                                    CStr(Not My.Computer.FileSystem.FileExists(Me.Info.DirectoryPath & fn)))
+                                    CStr(My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CombinePath(Me.Info.DirectoryPath, fn))))
                 End If
 
                 If Not My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CombinePath(Me.Info.DirectoryPath, fn)) Then
