@@ -76,7 +76,7 @@ Partial Class RightWriterForm
         Me.AnalyzeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ClearToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
+        Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SetReportFontToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.OpenFileContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.OpenTextFile = New System.Windows.Forms.ToolStripMenuItem
@@ -346,7 +346,7 @@ Partial Class RightWriterForm
         'SummaryContextMenu
         '
         Me.SummaryContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ShowSummaryCode})
-        Me.SummaryContextMenu.Name = "AnalysisReportContextMenu"
+        Me.SummaryContextMenu.Name = "SummaryContextMenu"
         Me.SummaryContextMenu.Size = New System.Drawing.Size(143, 26)
         '
         'ShowSummaryCode
@@ -705,16 +705,16 @@ Partial Class RightWriterForm
         '
         'ToolsToolStripMenuItem
         '
-        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.SetReportFontToolStripMenuItem})
+        Me.ToolsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OptionsToolStripMenuItem, Me.SetReportFontToolStripMenuItem})
         Me.ToolsToolStripMenuItem.Name = "ToolsToolStripMenuItem"
         Me.ToolsToolStripMenuItem.Size = New System.Drawing.Size(54, 20)
         Me.ToolsToolStripMenuItem.Text = "Tools"
         '
-        'ToolStripMenuItem2
+        'OptionsToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(182, 22)
-        Me.ToolStripMenuItem2.Text = "Options..."
+        Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
+        Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(182, 22)
+        Me.OptionsToolStripMenuItem.Text = "Options..."
         '
         'SetReportFontToolStripMenuItem
         '

@@ -211,7 +211,7 @@ Partial Public Class RightWriterForm
         UpdateStatus("Ready")
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click
         Dim options As New PropertyPages
         options.ShowDialog(Me)
         ShowSettings()

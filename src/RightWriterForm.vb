@@ -40,7 +40,6 @@ Partial Public Class RightWriterForm
     Friend WithEvents ResultsBrowser As System.Windows.Forms.WebBrowser
     Friend WithEvents AnalysisReportContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ShowHtmlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StyleLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents AnalysisStyle As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents SetReportFontToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

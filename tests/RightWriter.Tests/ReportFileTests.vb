@@ -63,7 +63,7 @@ Public Class ReportFileTests
     <Fact>
     Public Sub OptionsAndTheReportFontShowInTheNextReport()
         Using answer As New DialogAnswerer("Technical", "Apply and Close", "OK:14")
-            Form.ToolStripMenuItem2.PerformClick()
+            Form.OptionsToolStripMenuItem.PerformClick()
             Form.SetReportFontToolStripMenuItem.PerformClick()
         End Using
         Assert.Equal("Technical", Form.AnalysisStyle.Text)
@@ -80,7 +80,7 @@ Public Class ReportFileTests
         do64BitTest.SetValue(RightWriter.My.MyProject.Application, True)
         Try
             Using answer As New DialogAnswerer("Apply and Close")
-                Form.ToolStripMenuItem2.PerformClick()
+                Form.OptionsToolStripMenuItem.PerformClick()
             End Using
         Finally
             do64BitTest.SetValue(RightWriter.My.MyProject.Application, False)
