@@ -64,14 +64,11 @@ Public Class RWMatchItem
     End Property
 
     Public Function MarkHtmlAddress(ByVal addressMatch As System.Text.RegularExpressions.Match) As String
-        Dim A As String = addressMatch.Value
-        Dim C As String
-        Dim link As String = A.Split(New Char() {" "c})(0)
-        Dim Linkx As String = link.Split(New Char() {"<"c})(0)
-        ' Linkx is a prefix of the match, so this Substring stays in range.
-        Dim Aend As String = addressMatch.Value.Substring(Linkx.Length)
-        C = "<a href=" & """" & Linkx & """" & ">" & Linkx & "</a>"
-        Return C + Aend
+        Dim link As String = addressMatch.Value.Split(New Char() {" "c})(0)
+        Dim address As String = link.Split(New Char() {"<"c})(0)
+        ' address is a prefix of the match, so this Substring stays in range.
+        Dim rest As String = addressMatch.Value.Substring(address.Length)
+        Return "<a href=" & """" & address & """" & ">" & address & "</a>" + rest
     End Function
 
     Public Function MarkEmailAddress(ByVal EmailAddressMatch As System.Text.RegularExpressions.Match) As String
@@ -86,11 +83,11 @@ Public Class RWMatchItem
     Public ReadOnly Property Flags() As List(Of String)
         Get
             Dim retval As List(Of String) = New List(Of String)()
-            For Each retval2 As String In Me.itemFlagList
-                retval.Add(retval2)
+            For Each flag As String In Me.itemFlagList
+                retval.Add(flag)
             Next
-            For Each retval3 As String In Me.itemInfoFlagList
-                retval.Add(retval3)
+            For Each flag As String In Me.itemInfoFlagList
+                retval.Add(flag)
             Next
             Return retval
         End Get
@@ -271,7 +268,7 @@ Public Class RWMatchItem
         Try
             Return System.Text.RegularExpressions.Regex.Matches(stringtotest, pattern, System.Text.RegularExpressions.RegexOptions.IgnoreCase Or System.Text.RegularExpressions.RegexOptions.Compiled Or System.Text.RegularExpressions.RegexOptions.Multiline)
         Catch ex As Exception
-            Console.WriteLine("Nothing returned from DeoSearch()")
+            Console.WriteLine("Nothing returned from DoSearch()")
             Return Nothing
         End Try
     End Function
@@ -300,11 +297,11 @@ Public Class RWMatchItem
                 ' close match. For `replace "their" by "there"` with "replace" and "by", this
                 ' gives ` "their" `, which is trimmed to `their`. A negative length throws,
                 ' and the method then returns Nothing.
-                Dim cleanSub1 As String = LargerMatch.Value.Substring(opncap.Index + opncap.Length, clsCap.Index - (opncap.Index + opncap.Length))
-                Dim Subs1 As String = cleanSub1.Trim(New Char() {" "c})
+                Dim between As String = LargerMatch.Value.Substring(opncap.Index + opncap.Length, clsCap.Index - (opncap.Index + opncap.Length))
+                Dim words As String = between.Trim(New Char() {" "c})
 
                 ' Have the substring - cycle thru the search and get the first one found (if find the cap, do not check anymore)
-                For Each sm As Match In DoSearch(SearchString, Regex.Escape(Subs1.Trim(New Char() {""""c})))
+                For Each sm As Match In DoSearch(SearchString, Regex.Escape(words.Trim(New Char() {""""c})))
                     Return sm.Captures(0)
                 Next
             Next
@@ -470,7 +467,7 @@ Public Class RWMatchItem
     ''' copy is collected in ttips and later prepended by HighlightWords.
     ''' </summary>
     Private Function MakeSpan(ByVal ValueWithCode As String, ByVal ValueToWrap As String, ByVal elementID As String) As String
-        Dim tmp As String
+        Dim title As String
         Dim tttext As HtmlElement = BrowserObj.Document.CreateElement("DIV")
         tttext.Style = "display:none"
         Dim ttspan As HtmlElement = MakeHiddenSpan(ValueWithCode, elementID)
@@ -483,8 +480,8 @@ Public Class RWMatchItem
         myspan.Style = style
         ' The title sits inside a single-quoted script string, so apostrophes become a
         ' typographic quote.
-        tmp = GetCodeType(ValueWithCode).Replace("'", "&#8217;")
-        myspan.SetAttribute("onmouseover", "TagToTip('" & elementID & "',WIDTH,'-350',TITLE,'" & tmp & "')")
+        title = GetCodeType(ValueWithCode).Replace("'", "&#8217;")
+        myspan.SetAttribute("onmouseover", "TagToTip('" & elementID & "',WIDTH,'-350',TITLE,'" & title & "')")
         myspan.SetAttribute("onmouseout", "UnTip()")
 
         myspan.InnerText = ValueToWrap

@@ -181,7 +181,7 @@ Partial Public Class RightWriterForm
         Refresh()
         ReportTabControl.SelectedTab = InputPage
         Try
-            Analyze2()
+            Analyze()
         Catch ex As Exception
             MessageBox.Show("Error Info: " & vbCrLf & ex.Message & vbLf & "[" & ex.GetType.ToString & "]", Text,
                             MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
@@ -193,7 +193,7 @@ Partial Public Class RightWriterForm
         My.Application.DoEvents()
     End Sub
 
-    Private Sub Analyze2()
+    Private Sub Analyze()
         ' Each Replace works on the result of the one before, so the order matters: "a , b" is
         ' already "a,  b" after this line.
         TextToAnalyzeRTB.Text = TextToAnalyzeRTB.Text.Replace(" ,", ", ")

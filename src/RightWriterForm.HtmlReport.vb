@@ -19,7 +19,7 @@ Partial Public Class RightWriterForm
             ' Matches a lowercase letter followed by one or two periods and a space. The
             ' two-period branch is tried first, so "etc.. x" keeps both periods in one match. Each
             ' match is kept and followed by CRLF.
-            InsertCarriageReturn = Regex.Replace(TextToChange, "[a-z]\.{2} |[a-z]\.{1} ", AddressOf InsetIndividualCarriageReturn)
+            InsertCarriageReturn = Regex.Replace(TextToChange, "[a-z]\.{2} |[a-z]\.{1} ", AddressOf InsertIndividualCarriageReturn)
         Catch ex As Exception
             MessageBox.Show("Processing error reported in 'InsertCarriageReturn'" + vbCrLf + ex.Message +
                             vbCrLf + ex.StackTrace + vbCrLf + "[" + ex.GetType().ToString + "]", Me.Text, _
@@ -34,7 +34,7 @@ Partial Public Class RightWriterForm
     ''' <summary>
     ''' Keeps the matched text and only appends CRLF, so nothing is removed.
     ''' </summary>
-    Public Shared Function InsetIndividualCarriageReturn(m As Match) As String
+    Public Shared Function InsertIndividualCarriageReturn(m As Match) As String
         Return m.Value + vbCrLf
     End Function
 
@@ -264,7 +264,7 @@ Partial Public Class RightWriterForm
         Dim summary As String
         Dim ind As Integer
         Dim ParagraphText As String
-        Dim rwBrowser As HtmlElement
+        Dim summaryLink As HtmlElement
         ReportTabControl.SelectedTab = HTMLPage
         ' The marker must be present: if IndexOf returns -1, Substring throws
         ' ArgumentOutOfRangeException. Only the text before the marker is laid out as paragraphs.
@@ -364,9 +364,9 @@ Partial Public Class RightWriterForm
         ' The summary goes before the paragraphs, after the script tags.
         doctext += summary + vbCrLf + ParagraphText
         'append an "open summary" link
-        rwBrowser = AppendText("See summary page for analysis summary", "a", String.Empty, String.Empty)
-        rwBrowser.SetAttribute("href", "#ShowSummary")
-        doctext += vbCrLf + "<br />" + rwBrowser.OuterHtml
+        summaryLink = AppendText("See summary page for analysis summary", "a", String.Empty, String.Empty)
+        summaryLink.SetAttribute("href", "#ShowSummary")
+        doctext += vbCrLf + "<br />" + summaryLink.OuterHtml
         doctext += vbCrLf + "<hr />"
         Dim last As HtmlElement
         last = AppendText(String.Empty, "P", String.Empty, String.Empty)
