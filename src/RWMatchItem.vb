@@ -119,13 +119,7 @@ Public Class RWMatchItem
     End Function
 
     Public Function IsGoodMatch(ByVal flag As String) As Boolean
-        Dim code As String = GetPattern(itemString, flag)
-
-        If (code = "") Then
-            Return False
-        Else
-            Return True
-        End If
+        Return GetPattern(itemString, flag) <> ""
     End Function
 
 
@@ -513,8 +507,7 @@ Public Class RWMatchItem
     ''' the text, and the P is named "para" plus the paragraph id.
     ''' </summary>
     Public Function MarkParagraph(ByVal MatchValue As String) As String
-        Dim testStr As String = MatchValue
-        If testStr.Trim(New Char() {" "c, ControlChars.Cr, ControlChars.Lf}) = String.Empty Then
+        If MatchValue.Trim(New Char() {" "c, ControlChars.Cr, ControlChars.Lf}) = String.Empty Then
             Return MatchValue
         End If
         Return AppendText(MatchValue, "P", "para" & paraID, GetCodeStyle("paragraph")).OuterHtml()

@@ -721,7 +721,6 @@ Partial Public Class RightWriterForm
     Public Sub ShowHelp()
         ' Any failure to open the manual, such as no program for .pdf, leads to the prompt.
         Try
-            Dim psi As New ProcessStartInfo
             Process.Start(AppPath & "\RightWriter-Manual.pdf")
         Catch ex As Exception
             UpdateStatus("Action requires Adobe Acrobate to be installed!")
@@ -799,7 +798,7 @@ Partial Public Class RightWriterForm
                 If MessageBox.Show("File may not be a text file " & fui.Extension & vbCrLf & "Open anyway?" _
                         , Application.ProductName, MessageBoxButtons.YesNo _
                         , MessageBoxIcon.Question _
-                        , MessageBoxDefaultButton.Button1, CType(0, MessageBoxOptions)) <> DialogResult.Yes _
+                        , MessageBoxDefaultButton.Button1, 0) <> DialogResult.Yes _
                     Then Return False
             End If
             TextToAnalyzeRTB.LoadFile(FileName, RichTextBoxStreamType.PlainText)

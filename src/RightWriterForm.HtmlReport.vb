@@ -240,7 +240,7 @@ Partial Public Class RightWriterForm
         TTipTagsList = New List(Of String)
         WordHighLights = New List(Of String)
         UpdateStatus("Generating Html Report...(please wait)")
-        '1. build init html
+        'build init html
         Dim doctext As String = "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.1//EN"" ""http://www.w3.org/TR/xhtml11/DTD/xhtml11.dtd"">"
         doctext += vbCrLf + "<html xmlns=""http://www.w3.org/1999/xhtml"">"
         doctext += vbCrLf + "<head>"
@@ -254,7 +254,7 @@ Partial Public Class RightWriterForm
         ' Shows the head-only page first; SaveAndDisplayAnalysis adds the missing closing body and
         ' html tags, so this partial page is complete.
         SaveAndDisplayAnalysis(doctext, DataPath + "\test.htm")
-        '2. build, color code, handling sentence codes and qualifiers
+        'build, color code, handling sentence codes and qualifiers
         'iterate through outputtext and highlight the audit flags as we go
         UpdateStatus("Generating html Report...")
         Dim Code As String
@@ -346,7 +346,7 @@ Partial Public Class RightWriterForm
         UpdateStatus("Generating Paragraph " + MatchItem.ParagraphID.ToString)
         If CanceledProcessing Then Exit Sub
         If ParagraphText = String.Empty Then ParagraphText = MatchItem(RightWriteBrowser) Else ParagraphText += MatchItem(RightWriteBrowser)
-        '4. now add the lists
+        'now add the lists
         UpdateStatus("Building Analysis Report...")
         If CanceledProcessing Then Exit Sub
         UpdateStatus("Adding Flags...")
