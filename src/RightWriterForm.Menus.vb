@@ -107,7 +107,7 @@ Partial Public Class RightWriterForm
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click, CopyContextMenuItem.Click
         ' Relies on the copy items being enabled only while SelectionLength > 0, because
         ' Clipboard.SetText rejects an empty string.
-        Clipboard.SetText(TextToAnalyzeRTB.Text.Substring(TextToAnalyzeRTB.SelectionStart, TextToAnalyzeRTB.SelectionLength))
+        Clipboard.SetText(TextToAnalyzeRTB.SelectedText)
     End Sub
 
 #End Region

@@ -20,6 +20,10 @@ Public Class EditTests
         Assert.Equal("two", Clipboard.GetText())
         Form.SelectAllToolStripMenuItem.PerformClick()
         Assert.Equal("One two three", Form.TextToAnalyzeRTB.SelectedText)
+        Form.TextToAnalyzeRTB.Text = "First line here." & vbLf & "Second line."
+        Form.SelectAllToolStripMenuItem.PerformClick()
+        Form.CopyToolStripMenuItem.PerformClick()
+        Assert.Equal(Form.TextToAnalyzeRTB.Text, Clipboard.GetText())
     End Sub
 
     <Fact>
